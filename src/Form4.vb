@@ -45,6 +45,11 @@ Public Class Form4
         Next
     End Sub
 
+    Public Sub Form4_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        xlBook.Close(False)
+        xlApp.Quit()
+    End Sub
+
     Public Sub ComboBox2_SelectedValueChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedValueChanged
         Me.UseWaitCursor = True
         ComboBox3.Items.Clear()

@@ -5,19 +5,32 @@ Public Class Application
     Public Property ScreenUpdating As Boolean
     Public Property DisplayAlerts As Boolean
     Public ReadOnly Property Workbooks As New Workbooks
+
+    ' No Excel process runs here, so there is nothing left to end.
+    Public Sub Quit()
+    End Sub
 End Class
 
 Public Class Workbooks
+    ' Like Excel, an open workbook keeps its file from being written until it is closed.
     Public Function Open(Filename As String) As Workbook
-        Return New Workbook(New XLWorkbook(Filename))
+        Return New Workbook(New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.Read))
     End Function
 End Class
 
 Public Class Workbook
+    Private ReadOnly file As FileStream
     Private ReadOnly book As XLWorkbook
 
-    Friend Sub New(book As XLWorkbook)
-        Me.book = book
+    Friend Sub New(file As FileStream)
+        Me.file = file
+        book = New XLWorkbook(file)
+    End Sub
+
+    ' Nothing is ever changed here, so there is nothing to save.
+    Public Sub Close(SaveChanges As Object)
+        book.Dispose()
+        file.Dispose()
     End Sub
 
     Public ReadOnly Property Sheets(Name As String) As Worksheet

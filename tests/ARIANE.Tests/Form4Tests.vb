@@ -15,7 +15,7 @@ Public Class Form4Tests
     Private ReadOnly form As ARIANE.Form4 = New Start().OpenedForm()
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        form.Dispose()
+        form.Close()
     End Sub
 
     Private Function Box(name As String) As ComboBox
@@ -27,13 +27,15 @@ Public Class Form4Tests
     End Sub
 
     <Fact>
-    Public Sub StartOpensForm4ListingTheZonesBesideTheProgram()
+    Public Sub StartOpensForm4ListingTheZonesBesideTheProgramAndClosingFreesIt()
         form.Show()
         Dim exeFolder = Path.GetDirectoryName(GetType(ARIANE.Form4).Assembly.Location)
         Assert.Equal(exeFolder & "\listing.xlsx", form.Controls("TextBox2").Text)
         Assert.Equal({"EST", "NORD", "SUD"}, Box("ComboBox2").Items.Cast(Of String)())
         Dim bar = CType(form.Controls("ProgressBar2"), ProgressBar)
         Assert.Equal(bar.Maximum, bar.Value)
+        form.Close()
+        File.Open(exeFolder & "/listing.xlsx", FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
     End Sub
 
     <Fact>
