@@ -39,9 +39,8 @@ Public Class Form4
             Else
 
             End If
-            ' The value equals lngCnt and never exceeds Rows.Count, so the bar ends full. With 10
-            ' rows it runs from 2 to 10.
-            ProgressBar2.Value = lngCnt - 1 + 1
+            ' lngCnt ends at Rows.Count, so the bar ends full.
+            ProgressBar2.Value = lngCnt
         Next
     End Sub
 
@@ -65,7 +64,7 @@ Public Class Form4
             Else
 
             End If
-            ProgressBar2.Value = lngCnt - 1 + 1
+            ProgressBar2.Value = lngCnt
         Next
         ' Several SITE rows can share a site name, so repeats are removed.
         SupprDoublon(ComboBox3)
@@ -85,7 +84,7 @@ Public Class Form4
                 ' be split off on selection.
                 ComboBox4.Items.Add(f.Range(("C" & lngCnt)).Text & " * " & f.Range(("V" & lngCnt)).Text)
             End If
-            ProgressBar2.Value = lngCnt - 1 + 1
+            ProgressBar2.Value = lngCnt
         Next
         Me.UseWaitCursor = False
     End Sub
