@@ -34,8 +34,8 @@ Public Class Form4
         ' Row 1 is treated as a header.
         For lngCnt = 2 To range.Rows.Count
 
-            If f.Range(("A" & lngCnt)).Text <> "" Then
-                ComboBox2.Items.Add(f.Range(("A" & lngCnt)).Text)
+            If f.Range("A" & lngCnt).Text <> "" Then
+                ComboBox2.Items.Add(f.Range("A" & lngCnt).Text)
             Else
 
             End If
@@ -59,8 +59,8 @@ Public Class Form4
         range = f.UsedRange
         ProgressBar2.Maximum = range.Rows.Count
         For lngCnt = 2 To range.Rows.Count
-            If f.Range(("A" & lngCnt)).Text = ComboBox2.Text Then
-                ComboBox3.Items.Add(f.Range(("B" & lngCnt)).Text)
+            If f.Range("A" & lngCnt).Text = ComboBox2.Text Then
+                ComboBox3.Items.Add(f.Range("B" & lngCnt).Text)
             Else
 
             End If
@@ -79,10 +79,10 @@ Public Class Form4
         range = f.UsedRange
         ProgressBar2.Maximum = range.Rows.Count
         For lngCnt = 2 To range.Rows.Count
-            If f.Range(("B" & lngCnt)).Text = ComboBox3.Text Then
+            If f.Range("B" & lngCnt).Text = ComboBox3.Text Then
                 ' Column C is the code and column V the label, joined with " * " so the code can
                 ' be split off on selection.
-                ComboBox4.Items.Add(f.Range(("C" & lngCnt)).Text & " * " & f.Range(("V" & lngCnt)).Text)
+                ComboBox4.Items.Add(f.Range("C" & lngCnt).Text & " * " & f.Range("V" & lngCnt).Text)
             End If
             ProgressBar2.Value = lngCnt
         Next
@@ -94,7 +94,7 @@ Public Class Form4
 
         Dim str As String
 
-        str = (ComboBox4.Text)
+        str = ComboBox4.Text
         Dim newval As String()
         Dim separator(0) As Char
         separator(0) = "*"
