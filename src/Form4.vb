@@ -36,8 +36,6 @@ Public Class Form4
 
             If f.Range("A" & lngCnt).Text <> "" Then
                 ComboBox2.Items.Add(f.Range("A" & lngCnt).Text)
-            Else
-
             End If
             ' lngCnt ends at Rows.Count, so the bar ends full.
             ProgressBar2.Value = lngCnt
@@ -61,8 +59,6 @@ Public Class Form4
         For lngCnt = 2 To range.Rows.Count
             If f.Range("A" & lngCnt).Text = ComboBox2.Text Then
                 ComboBox3.Items.Add(f.Range("B" & lngCnt).Text)
-            Else
-
             End If
             ProgressBar2.Value = lngCnt
         Next
