@@ -92,14 +92,11 @@ Public Class Form4
 
         str = ComboBox4.Text
         Dim newval As String()
-        Dim separator(0) As Char
-        separator(0) = "*"
         ' Items are built as "code * label", so the part before the first "*" is the code. For
         ' example, "P12 * Pump" gives "P12 ". The trim removes the trailing space. An empty
         ' selection gives an empty code.
-        newval = str.Split(separator)
-        TextBox3.Text = newval(0)
-        TextBox3.Text = TextBox3.Text.Trim()
+        newval = str.Split("*"c)
+        TextBox3.Text = newval(0).Trim()
 
         Me.UseWaitCursor = False
     End Sub
